@@ -1,0 +1,59 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.newwin = New System.Windows.Forms.Timer(Me.components)
+        Me.movetm = New System.Windows.Forms.Timer(Me.components)
+        Me.pokomove = New System.Windows.Forms.Timer(Me.components)
+        Me.SuspendLayout()
+        '
+        'newwin
+        '
+        Me.newwin.Enabled = True
+        Me.newwin.Interval = 500
+        '
+        'movetm
+        '
+        Me.movetm.Enabled = True
+        Me.movetm.Interval = 80
+        '
+        'pokomove
+        '
+        Me.pokomove.Interval = 25
+        '
+        'Form1
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(304, 290)
+        Me.DoubleBuffered = True
+        Me.Name = "Form1"
+        Me.Text = "poko"
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents newwin As System.Windows.Forms.Timer
+    Friend WithEvents movetm As System.Windows.Forms.Timer
+    Friend WithEvents pokomove As System.Windows.Forms.Timer
+End Class
