@@ -45,7 +45,9 @@ Public Class Form1
                 pokomove.Enabled = False
                 newwin.Enabled = False
                 movetm.Enabled = False
+                koniec = True
                 Form2.koniec()
+                Exit For
             End If
         Next
 
