@@ -42,6 +42,12 @@ Public Class GameTests
         Raise(poko, "OnKeyDown", New KeyEventArgs(key))
     End Sub
 
+    ' Enter's bar lies 27 to 42 pixels below Poko's top, and Poko starts at the top.
+    Sub SmashAWindowAtTheBar()
+        Windows().Add(New Point(200, 30))
+        Press(Keys.Enter)
+    End Sub
+
     <Fact>
     Sub StartShowsTheScoresAndLoadsTheSoundsAndPictures()
         Assert.True(punkty.Visible)
@@ -85,12 +91,10 @@ Public Class GameTests
         Assert.Empty(Windows())
     End Sub
 
-    ' Enter's bar lies 27 to 42 pixels below Poko's top, and Poko starts at the top.
     <Fact>
     Sub EnterSmashesTheOneWindowAtPokosBarForAPoint()
-        Windows().Add(New Point(200, 30))
         Windows().Add(New Point(100, 150))
-        Press(Keys.Enter)
+        SmashAWindowAtTheBar()
         Assert.Equal({New Point(100, 150)}, Windows())
         Assert.Equal("1", punkty.pts.Text)
     End Sub
@@ -106,8 +110,7 @@ Public Class GameTests
     <Fact>
     Sub TheTenthPointRaisesTheLevelAndShortensTheMoveInterval()
         SetField("pts", 9)
-        Windows().Add(New Point(200, 30))
-        Press(Keys.Enter)
+        SmashAWindowAtTheBar()
         Assert.Equal("2", punkty.lv.Text)
         Assert.Equal(70, poko.movetm.Interval)
     End Sub
@@ -116,8 +119,7 @@ Public Class GameTests
     Sub PastLevelNineTheTenthPointWidensTheStepInstead()
         SetField("pts", 19)
         SetField("lv", 9)
-        Windows().Add(New Point(200, 30))
-        Press(Keys.Enter)
+        SmashAWindowAtTheBar()
         Assert.Equal("10", punkty.lv.Text)
         Assert.Equal(80, poko.movetm.Interval)
         Windows().Add(New Point(100, 150))
