@@ -111,6 +111,8 @@ Public Class Form1
     End Sub
 
     Private Sub newwin_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles newwin.Tick
+        ' No window fits while the form is lower than one, as when it is minimized.
+        If ClientSize.Height < My.Resources.res1.win.Height Then Exit Sub
         ' The upper limit of Next is exclusive, so a new window always fits fully inside the form
         ' vertically.
         windowsy.Add(New Point(ClientSize.Width, r.Next(ClientSize.Height - My.Resources.res1.win.Height)))

@@ -89,6 +89,10 @@ Public Class GameTests
         Assert.Equal(New Point(spawned.X - 4 * ticksOnForm, spawned.Y), Assert.Single(Windows()))
         Tick(poko.movetm)
         Assert.Empty(Windows())
+
+        poko.ClientSize = New Size(poko.ClientSize.Width, win.Height - 1)
+        Tick(poko.newwin)
+        Assert.Empty(Windows())
     End Sub
 
     <Fact>
