@@ -39,9 +39,9 @@ Public Class Form1
 
         For Each win In windowsy
             g.DrawImage(winimg, win)
-            Dim rekt As New Rectangle(pokox, pokoy, pokoimg.Width, pokoimg.Height)
-            Dim rekt2 As New Rectangle(win, New Size(winimg.Width, winimg.Height))
-            If rekt.IntersectsWith(rekt2) Then
+            Dim pokorect As New Rectangle(pokox, pokoy, pokoimg.Width, pokoimg.Height)
+            Dim winrect As New Rectangle(win, New Size(winimg.Width, winimg.Height))
+            If pokorect.IntersectsWith(winrect) Then
                 pokomove.Enabled = False
                 newwin.Enabled = False
                 movetm.Enabled = False
@@ -51,7 +51,7 @@ Public Class Form1
             End If
         Next
 
-        For Each dbfc As Bonus In Bonusy
+        For Each bonus As Bonus In Bonusy
 
         Next
 
