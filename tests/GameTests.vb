@@ -1,6 +1,6 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-' The jobs of ../shared/JOBS.md, each through the program's own Form1 and its Form2, shown as
+' What a player does, each through the program's own Form1 and its Form2, shown as
 ' My.Application shows them. The handlers are reached through the events that the form raises.
 Public Class GameTests
     Implements IDisposable
